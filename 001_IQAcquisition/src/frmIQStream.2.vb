@@ -14,6 +14,14 @@ Partial Public Class frmIQStream
     Friend WithEvents lblPCIeStatus As System.Windows.Forms.Button
 
     ''' <summary>
+    ''' State of the title-bar drag: Moving from MouseDown until MouseUp.
+    ''' </summary>
+    Friend Enum MOuseMovements
+        None
+        Moving
+    End Enum
+
+    ''' <summary>
     ''' Unknown is zero, so an unassigned Platforms value reads as Unknown.
     ''' </summary>
     Friend Enum Platforms
@@ -47,6 +55,14 @@ Partial Public Class frmIQStream
         Public TestSpeed As Integer
         Public StopOnError As Boolean
         Public Filename As String
+
+        ''' <summary>
+        ''' The RunStream argument line: the fields in their declared order, one space apart, with
+        ''' StopOnError as 0 or 1 and the file name last.
+        ''' </summary>
+        Public Overrides Function ToString() As String
+            Return String.Format("{0} {1} {2} {3} {4}", PacketCount, Interleave, TestSpeed, If(StopOnError, 1, 0), Filename)
+        End Function
     End Structure
 
 End Class

@@ -12,6 +12,9 @@ Partial Public Class frmIQStream
     Dim FormLocation As Rectangle
     Dim MouseDwnScreen As Point
     Dim comboHostnameModified As Boolean
+    Friend SPA_Model As String = ""
+    Friend Capturebits As Sam.BitDepth
+    Dim eStreamResult As T_QPCIe_ReturnCodes
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -476,7 +479,7 @@ Partial Public Class frmIQStream
 
     End Sub
 
-    Private Sub frmIQStream_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub frmIQStream_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim blue As Pen = New Pen(Color.FromArgb(255, 53, 143, 122), 3)
         ' The rectangle is inset by 1 and shrunk by 3 so the 3-pixel pen stays fully inside the
         ' client area.
@@ -589,6 +592,324 @@ Partial Public Class frmIQStream
         Me.bttnStreamIQ.Enabled = False
         Me.comboHostnameModified = True
         Me.comboRaptorOutputPort.Enabled = False
+    End Sub
+
+    Public Sub New()
+        ' The designer half has no DesignerGenerated attribute, so the controls are built here.
+        InitializeComponent()
+    End Sub
+
+    Private Sub frmIQStream_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.comboOutputFormat.Items.Add("XDAT (xdat)")
+        Me.comboRaptorOutputPort.Items.AddRange(New Object() {"Ethernet", "PCIe"})
+        FillCaptureLists()
+        Me.comboOutputFormat.SelectedIndex = 0
+        Me.comboRaptorOutputPort.SelectedIndex = 0
+        UpdateStreamStatus()
+        UpdateDiskSpace()
+        Me.Timer1.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the bandwidth and bit depth lists for ModelFamily, keeping the selected positions
+    ''' that still exist; a new bit depth list starts at 16 Bits.
+    ''' </summary>
+    Private Sub FillCaptureLists()
+        Dim bRaptor As Boolean = Me.ModelFamily = Platforms.Raptor
+        Dim iBandwidth As Integer = Math.Max(Me.comboCaptureBandwidth.SelectedIndex, 0)
+        Dim iBitDepth As Integer = Me.comboCaptureBitDepth.SelectedIndex
+        Me.comboCaptureBandwidth.Items.Clear()
+        For Each eBW As BandWidthList In [Enum].GetValues(GetType(BandWidthList))
+            If (eBW >= 20) = bRaptor Then Me.comboCaptureBandwidth.Items.Add(FormatFrequency(CLng(BandWidthHz(eBW)), ""))
+        Next
+        Me.comboCaptureBitDepth.Items.Clear()
+        Me.comboCaptureBitDepth.Items.AddRange(New Object() {"8 Bits", "10 Bits", "16 Bits"})
+        If bRaptor Then Me.comboCaptureBitDepth.Items.AddRange(New Object() {"32 Bits", "32 Bits Float"})
+        Me.comboCaptureBandwidth.SelectedIndex = Math.Min(iBandwidth, Me.comboCaptureBandwidth.Items.Count - 1)
+        If iBitDepth < 0 OrElse iBitDepth >= Me.comboCaptureBitDepth.Items.Count Then iBitDepth = Sam.BitDepth.Int16
+        Me.comboCaptureBitDepth.SelectedIndex = iBitDepth
+    End Sub
+
+    Private Sub comboList_DrawItem(sender As Object, e As DrawItemEventArgs) Handles comboCaptureBandwidth.DrawItem, comboRaptorOutputPort.DrawItem, comboCaptureBitDepth.DrawItem, comboOutputFormat.DrawItem
+        e.DrawBackground()
+        If e.Index > -1 Then
+            Using objBrush As New SolidBrush(e.ForeColor)
+                e.Graphics.DrawString(CType(sender, ComboBox).Items(e.Index).ToString, e.Font, objBrush, e.Bounds)
+            End Using
+        End If
+        e.DrawFocusRectangle()
+    End Sub
+
+    Private Sub bttnHelp_Click(sender As Object, e As EventArgs) Handles bttnHelp.Click
+        MsgBox(String.Format("{0} {1}{2}{2}1. Type the analyzer's host name or address into Analyzer URL and leave the box: the LED turns green when the analyzer answers.{2}" &
+                             "2. Press Download Settings to read the capture settings from the analyzer, or set them on the form.{2}" &
+                             "3. Choose the output folder, format and run length, then press Stream IQ Data; press it again to stop.", Application.ProductName, Application.ProductVersion, vbCrLf),
+               MsgBoxStyle.Information, Application.ProductName)
+    End Sub
+
+    ''' <summary>
+    ''' PCIe link speed in GT/s; 0 when the card's DLL is missing.
+    ''' </summary>
+    Private Function PCIeLinkSpeed() As Single
+        Try
+            Return PCI_Status()
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
+
+    Private Sub bttnInformation_Click(sender As Object, e As EventArgs) Handles bttnInformation.Click
+        ' comboHostname passes the host name as the sender; only a click on the button shows the
+        ' analyzer's details.
+        Dim strHost As String = Me.comboHostname.Text.Trim
+        Dim eStatus As StatusResponse = StatusResponse.Ok
+        Dim strIdentity As String = ""
+        If Ping(strHost, 1000) > -1 Then strIdentity = SendSCPI("*IDN?", strHost, 3000).Trim
+        Dim strFields() As String = strIdentity.Split(","c)
+        If strFields.Length > 1 Then
+            Me.SPA_Model = strFields(1).Trim
+            Me.ModelFamily = If(Me.SPA_Model = "MS2090A", Platforms.Raptor, Platforms.SleepyHollow)
+            FillCaptureLists()
+        Else
+            Me.SPA_Model = ""
+            Me.ModelFamily = Platforms.Unknown
+            eStatus = StatusResponse.No_Response
+        End If
+        If Me.ModelFamily = Platforms.SleepyHollow Then eStatus = eStatus Or StatusResponse.SleepyHollow
+        Dim sngLinkSpeed As Single = PCIeLinkSpeed()
+        If sngLinkSpeed = 0 Then
+            eStatus = eStatus Or StatusResponse.Missing_PCIe
+        ElseIf sngLinkSpeed < 8 Then
+            eStatus = eStatus Or StatusResponse.Degraded_PCIe
+        End If
+        Me.lblSPAModel.Text = Me.SPA_Model
+
+        Dim bAnswered As Boolean = (eStatus And StatusResponse.No_Response) = 0
+        If Not bAnswered Then
+            Me.bttnConnectAnalyzer.ImageKey = "Red LED"
+        ElseIf (eStatus And (StatusResponse.Missing_PCIe Or StatusResponse.Degraded_PCIe)) <> 0 Then
+            Me.bttnConnectAnalyzer.ImageKey = "Yellow LED"
+        Else
+            Me.bttnConnectAnalyzer.ImageKey = "Green LED"
+        End If
+        If (eStatus And StatusResponse.Missing_PCIe) <> 0 Then
+            Me.lblPCIeStatus.BackColor = Color.LightCoral
+        ElseIf (eStatus And StatusResponse.Degraded_PCIe) <> 0 Then
+            Me.lblPCIeStatus.BackColor = Color.Yellow
+        Else
+            Me.lblPCIeStatus.BackColor = Color.LightGreen
+        End If
+        Me.bttnStreamIQ.Enabled = bAnswered
+        Me.comboRaptorOutputPort.Enabled = bAnswered
+
+        If Not bAnswered Then
+            MsgBox("No response from spectrum analyzer.", MsgBoxStyle.Critical, Application.ProductName)
+        ElseIf sender Is Me.bttnInformation Then
+            MsgBox(String.Format("Analyzer: {0}{1}Model: {2}{1}PCIe link speed: {3} GT/s", strIdentity, vbCrLf, Me.SPA_Model, sngLinkSpeed), MsgBoxStyle.Information, Application.ProductName)
+        End If
+    End Sub
+
+    Private Sub bttnConnectAnalyzer_Click(sender As Object, e As EventArgs) Handles bttnConnectAnalyzer.Click
+        bttnInformation_Click(Me.comboHostname.Text, e)
+    End Sub
+
+    Private Sub bttnReset_Click(sender As Object, e As EventArgs) Handles bttnReset.Click
+        If MsgBox("Reset the spectrum analyzer to its factory defaults?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Application.ProductName) = MsgBoxResult.Yes Then
+            SendSCPI("*RST", Me.comboHostname.Text, 3000)
+            bttnDownloadSettings_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub SendOutputPort()
+        SendSCPI(":SENSe:IQ:PORT " & If(Me.comboRaptorOutputPort.SelectedIndex = 1, "PCIe", "ETHernet"), Me.comboHostname.Text, 3000)
+    End Sub
+
+    Private Sub comboRaptorOutputPort_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboRaptorOutputPort.SelectedIndexChanged
+        SendOutputPort()
+        Me.lblPCIeStatus.Visible = Me.comboRaptorOutputPort.SelectedIndex = 1
+    End Sub
+
+    Private Sub lblPCIeStatus_Click(sender As Object, e As EventArgs) Handles lblPCIeStatus.Click
+        Dim sngLinkSpeed As Single = PCIeLinkSpeed()
+        Dim strMeaning As String = "The PCIe link runs at full speed."
+        If sngLinkSpeed = 0 Then
+            strMeaning = "No PCIe link: the PCIe card or its driver is missing."
+        ElseIf sngLinkSpeed < 8 Then
+            strMeaning = "The PCIe link is degraded: a fast stream may lose data."
+        End If
+        MsgBox(String.Format("PCIe link speed: {0} GT/s{1}{2}", sngLinkSpeed, vbCrLf, strMeaning), MsgBoxStyle.Information, Application.ProductName)
+    End Sub
+
+    Private Sub txtCenterFreq_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCenterFreq.KeyPress
+        ' 'G', 'M' and 'K' set the units instead of being typed.
+        Dim iUnit As Integer = "KMG".IndexOf(Char.ToUpper(e.KeyChar))
+        If iUnit > -1 Then
+            Me.lblFreqUnits.Text = {"kHz", "MHz", "GHz"}(iUnit)
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub GetSampleRate(ByVal eBW As BandWidthList)
+        SamplesPerSecond = 1.25 * BandWidthHz(eBW)
+        Me.lblSampleRate.Text = "(Sample rate: " & FormatFrequency(CLng(SamplesPerSecond), "") & ")"
+    End Sub
+
+    Private Sub comboCaptureBandwidth_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboCaptureBandwidth.SelectedIndexChanged
+        If Me.comboCaptureBandwidth.SelectedIndex < 0 Then Exit Sub
+        Dim eBW As BandWidthList = Me.comboCaptureBandwidth.SelectedIndex
+        If Me.ModelFamily = Platforms.Raptor Then eBW += 20
+        GetSampleRate(eBW)
+    End Sub
+
+    ''' <summary>
+    ''' Sends every capture setting on the form to the analyzer.
+    ''' </summary>
+    Private Sub SetupIQStream()
+        Dim strHost As String = Me.comboHostname.Text
+        SendSCPI(":SENSe:FREQuency:CENTer " & CLng(FrequencyValue(Me.txtCenterFreq.Text & Me.lblFreqUnits.Text)), strHost, 3000)
+        If Me.ModelFamily = Platforms.Raptor Then
+            SendSCPI(":IQ:SAMPle SB" & (Me.comboCaptureBandwidth.SelectedIndex + 1), strHost, 3000)
+        Else
+            SendSCPI(":IQ:BANDwidth " & CLng(FrequencyValue(Me.comboCaptureBandwidth.Text)), strHost, 3000)
+        End If
+        SendSCPI(":IQ:BITS " & {"I8", "I10", "I16", "I32", "F32"}(Capturebits), strHost, 3000)
+        SendSCPI(":DISPlay:WINDow:TRACe:Y:SCALe:RLEVel " & Me.updnReferenceLevel.Value.ToString(Globalization.CultureInfo.InvariantCulture), strHost, 3000)
+        If Me.chkAutoAttenuation.Checked Then
+            SendSCPI(":SENSe:POWer:RF:ATTenuation:AUTO 1", strHost, 3000)
+        Else
+            SendSCPI(":SENSe:POWer:RF:ATTenuation:AUTO 0", strHost, 3000)
+            SendSCPI(":SENSe:POWer:RF:ATTenuation " & Me.updnAttenuation.Value.ToString(Globalization.CultureInfo.InvariantCulture), strHost, 3000)
+        End If
+        SendSCPI(":SENSe:POWer:RF:GAIN:STATe " & If(Me.chkPreamp.Checked, "1", "0"), strHost, 3000)
+        SendOutputPort()
+        SendSCPI(":SENS:IQ:TIME " & If(Me.chkTimeStamp.Checked, "1", "0"), strHost, 3000)
+    End Sub
+
+    Private Sub bttnStreamIQ_Click(sender As Object, e As EventArgs) Handles bttnStreamIQ.Click
+        If Not boolStreaming Then
+            Me.bttnStreamIQ.ImageKey = "Stop"
+            Me.bttnStreamIQ.Text = "  Stop Streaming"
+            boolStopStreaming = False
+            boolStreaming = True
+            DMA_StartFileSave()
+        Else
+            ' DMA_StartFileSave ends the stream at its next pause and puts the button back.
+            boolStopStreaming = True
+            boolStreaming = False
+            Me.bttnStreamIQ.ImageKey = "Wait"
+            Me.bttnStreamIQ.Text = "  Stopping..."
+            Me.bttnStreamIQ.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Packets of 4,194,304 bytes for the chosen run length; 0 streams until StopStream.
+    ''' </summary>
+    Private Function PacketsToCapture() As Integer
+        If Me.radioCaptureBytes.Checked Then
+            Return CInt(Math.Ceiling(Me.updnCaptureBytes.Value * 1073741824D / 4194304D))
+        ElseIf Me.radioCaptureTime.Checked Then
+            Return CInt(Math.Ceiling(Me.updnCaptureTime.Value * SamplesPerSecond * Val(Me.comboCaptureBitDepth.Text) / 4 / 4194304))
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Runs RunStream on a background thread; boolStreaming turns False when it returns.
+    ''' </summary>
+    Private Sub StreamDMAToFile(ByVal strFileName As String)
+        Dim objArgs As StreamArgs
+        objArgs.PacketCount = PacketsToCapture()
+        objArgs.StopOnError = Me.chkStopOnErrors.Checked
+        objArgs.Filename = strFileName
+        Me.eStreamResult = T_QPCIe_ReturnCodes.QPCIe_SUCCESS
+        Dim objThread As New Threading.Thread(Sub()
+                                                  Me.eStreamResult = CType(RunStream(objArgs.ToString), T_QPCIe_ReturnCodes)
+                                                  boolStreaming = False
+                                              End Sub)
+        objThread.IsBackground = True
+        objThread.Start()
+    End Sub
+
+    Private Sub StopStreaming()
+        boolStreaming = False
+        boolStopStreaming = False
+        UpdateStreamStatus()
+    End Sub
+
+    ''' <summary>
+    ''' Enables or disables the settings and the buttons beside Help, and sets the Stream button.
+    ''' </summary>
+    Private Sub EnableControls(ByVal bEnable As Boolean, ByVal bStreamButton As Boolean)
+        Me.pnlMainUI.Enabled = bEnable
+        For Each objControl As Control In Me.Panel2.Controls
+            If objControl IsNot Me.bttnHelp Then objControl.Enabled = bEnable
+        Next
+        Me.bttnStreamIQ.Enabled = bStreamButton
+    End Sub
+
+    ''' <summary>
+    ''' Waits the given seconds while the form keeps responding.
+    ''' </summary>
+    Private Sub Pause(ByVal sngSeconds As Single)
+        Dim objWatch As Stopwatch = Stopwatch.StartNew()
+        Do While objWatch.Elapsed.TotalSeconds < sngSeconds
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Sub UpdateStreamStatus()
+        If File.Exists(ErrorFile) Then
+            Me.lblStreamStatus.Text = String.Format("{0} transfer error(s)", File.ReadAllLines(ErrorFile).Count(Function(strLine) strLine.Trim.Length > 0))
+        ElseIf Me.eStreamResult <> T_QPCIe_ReturnCodes.QPCIe_SUCCESS Then
+            Me.lblStreamStatus.Text = Me.eStreamResult.ToString
+        Else
+            Me.lblStreamStatus.Text = If(boolStreaming, "Streaming", "Ready")
+        End If
+        Me.lnkErrorDetails.Visible = File.Exists(ErrorFile)
+    End Sub
+
+    Private Sub UpdateDiskSpace()
+        Try
+            Dim objDrive As New DriveInfo(Path.GetPathRoot(Path.GetFullPath(Me.txtOutputFolder.Text.Trim)))
+            Me.lblFreeSpace.Text = "Free: " & FormatRate(objDrive.AvailableFreeSpace) & "B"
+        Catch ex As Exception
+            ' No output folder yet
+            Me.lblFreeSpace.Text = "Free: -"
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The next free number of IQ_Stream_NNN in the folder, which is created here when it is new.
+    ''' </summary>
+    Private Function GetFileNumber(ByVal strFolder As String, ByVal strExtension As String) As Integer
+        Directory.CreateDirectory(strFolder)
+        Dim iNumber As Integer = 1
+        Do While File.Exists(String.Format("{0}\IQ_Stream_{1:D3}.{2}", strFolder, iNumber, strExtension))
+            iNumber += 1
+        Loop
+        Return iNumber
+    End Function
+
+    Private Sub radioRunLength_CheckedChanged(sender As Object, e As EventArgs) Handles radioFreeRun.CheckedChanged, radioCaptureTime.CheckedChanged, radioCaptureBytes.CheckedChanged
+        Me.updnCaptureTime.Enabled = Me.radioCaptureTime.Checked
+        Me.updnCaptureBytes.Enabled = Me.radioCaptureBytes.Checked
+        Me.chkContinuousFileSize.Enabled = Me.radioCaptureBytes.Checked
+    End Sub
+
+    Private Sub bttnOutputFolder_Click(sender As Object, e As EventArgs) Handles bttnOutputFolder.Click
+        Using objDialog As New FolderBrowserDialog()
+            objDialog.SelectedPath = Me.txtOutputFolder.Text
+            If objDialog.ShowDialog() = DialogResult.OK Then
+                Me.txtOutputFolder.Text = objDialog.SelectedPath
+                UpdateDiskSpace()
+            End If
+        End Using
+    End Sub
+
+    Private Sub txtOutputFolder_LostFocus(sender As Object, e As EventArgs) Handles txtOutputFolder.LostFocus
+        UpdateDiskSpace()
     End Sub
 
     'Form overrides dispose to clean up the component list.

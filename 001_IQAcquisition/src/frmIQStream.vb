@@ -786,7 +786,9 @@ Partial Public Class frmIQStream
     End Sub
 
     Private Sub bttnStreamIQ_Click(sender As Object, e As EventArgs) Handles bttnStreamIQ.Click
-        If Not boolStreaming Then
+        ' boolStreaming is also False between the files of a series, so the button's state tells
+        ' a start from a stop.
+        If Me.bttnStreamIQ.ImageKey = "Play" Then
             Me.bttnStreamIQ.ImageKey = "Stop"
             Me.bttnStreamIQ.Text = "  Stop Streaming"
             boolStopStreaming = False

@@ -68,14 +68,16 @@ Module TestSupport
     ''' iStopAfterMs when it is given.
     ''' </summary>
     Friend Sub Stream(ByVal objForm As frmIQStream, Optional ByVal iStopAfterMs As Integer = 0)
-        Using objTimer As New Timer With {.Interval = Math.Max(iStopAfterMs, 1)}
-            AddHandler objTimer.Tick, Sub()
-                                          objTimer.Stop()
-                                          objForm.bttnStreamIQ.PerformClick()
-                                      End Sub
-            If iStopAfterMs > 0 Then objTimer.Start()
-            objForm.bttnStreamIQ.PerformClick()
-        End Using
+        If iStopAfterMs > 0 Then
+            ' The click is posted from another thread: the stream's own loop delivers it.
+            Dim objStopper As New Threading.Thread(Sub()
+                                                       Threading.Thread.Sleep(iStopAfterMs)
+                                                       objForm.BeginInvoke(New MethodInvoker(AddressOf objForm.bttnStreamIQ.PerformClick))
+                                                   End Sub)
+            objStopper.IsBackground = True
+            objStopper.Start()
+        End If
+        objForm.bttnStreamIQ.PerformClick()
     End Sub
 
     Friend Function NewFolder() As String

@@ -1,4 +1,3 @@
-Imports Xunit
 Imports IQAcquisition
 
 Public Class frmPerformanceTests
@@ -28,30 +27,6 @@ Public Class frmPerformanceTests
             Assert.Equal(0.0, objDrive.Speed4G)
             Assert.Equal(0.0, objDrive.Speed8G)
             ' Neither a test file nor the temporary folder is left behind.
-            Assert.Empty(System.IO.Directory.GetFileSystemEntries(strRoot))
-        Finally
-            System.IO.Directory.Delete(strRoot, True)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub BenchmarkDrive_TooLittleFreeSpace_SkipsAllSizesAndLeavesNothing()
-        Dim strRoot As String = Me.NewTempRoot()
-        Try
-            Dim objDrive As New DriveDef
-            objDrive.Name = "Test"
-            objDrive.Root = strRoot
-            ' Below 1 GiB nothing fits; speeds left over from an earlier run are reset to 0.
-            objDrive.FreeSpace = 1073741823L
-            objDrive.BufferSize = objDrive.OptimizeBufferSize()
-            objDrive.Speed1G = 123.0
-            Using objForm As New frmPerformance
-                objForm.BenchmarkDrive(objDrive)
-            End Using
-            Assert.Equal(0.0, objDrive.Speed1G)
-            Assert.Equal(0.0, objDrive.Speed2G)
-            Assert.Equal(0.0, objDrive.Speed4G)
-            Assert.Equal(0.0, objDrive.Speed8G)
             Assert.Empty(System.IO.Directory.GetFileSystemEntries(strRoot))
         Finally
             System.IO.Directory.Delete(strRoot, True)

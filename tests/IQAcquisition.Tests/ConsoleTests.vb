@@ -16,7 +16,7 @@ Public Class ConsoleTests
     <Fact>
     Public Sub OneStreamWritesItsPacketsAndTellsTheResult()
         Dim strFolder As String = NewFolder()
-        Assert.Equal("QPCIe_SUCCESS" & vbCrLf & "12582912 bytes" & vbCrLf, RunConsole("1", "3", "100", "0", Path.Combine(strFolder, "capture.dgz")).Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+        Assert.Equal({"QPCIe_SUCCESS", "12582912 bytes"}, RunConsole("1", "3", "100", "0", Path.Combine(strFolder, "capture.dgz")).Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries))
         Assert.StartsWith("QPCIe_FAILURE", RunConsole("1", "3", "100", "0", Path.Combine(strFolder, "missing", "capture.dgz")))
         Assert.StartsWith("Usage: IQConsole", RunConsole())
         Directory.Delete(strFolder, True)

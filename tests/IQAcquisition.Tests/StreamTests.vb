@@ -6,21 +6,21 @@ Public Class StreamTests
     ''' <summary>
     ''' A connected main window that streams into a new folder with the given run length.
     ''' </summary>
-    Private Function StreamingForm(ByVal strFolder As String, ByVal objRunLength As RadioButton) As frmIQStream
+    Private Function StreamingForm(ByVal strFolder As String, ByVal strRunLength As String) As frmIQStream
         StartAnalyzer()
         Dim objForm As frmIQStream = OpenForm()
         objForm.txtOutputFolder.Text = strFolder
         objForm.comboCaptureBandwidth.SelectedIndex = 3
         objForm.updnCaptureBytes.Value = 0.1D
         objForm.updnCaptureTime.Value = 1
-        objForm.GroupBox1.Controls.OfType(Of RadioButton).First(Function(r) r.Name = objRunLength.Name).Checked = True
+        CType(objForm.GroupBox1.Controls(strRunLength), RadioButton).Checked = True
         Return objForm
     End Function
 
     <Fact>
     Public Sub RunTimeWritesThePacketsOfItsDuration()
         Dim strFolder As String = NewFolder()
-        Using objForm As frmIQStream = StreamingForm(strFolder, New RadioButton With {.Name = "radioCaptureTime"})
+        Using objForm As frmIQStream = StreamingForm(strFolder, "radioCaptureTime")
             Stream(objForm)
             ' 1 s × 25 MS/s × 16 bits / 4 = 100,000,000 bytes, rounded up to 24 packets.
             Assert.Equal(24 * PACKET, New FileInfo(Directory.GetFiles(strFolder, "*.dgz").Single).Length)
@@ -32,7 +32,7 @@ Public Class StreamTests
     <Fact>
     Public Sub FreeRunWritesWholePacketsUntilStop()
         Dim strFolder As String = NewFolder()
-        Using objForm As frmIQStream = StreamingForm(strFolder, New RadioButton With {.Name = "radioFreeRun"})
+        Using objForm As frmIQStream = StreamingForm(strFolder, "radioFreeRun")
             Stream(objForm, 1500)
             Dim lngBytes As Long = New FileInfo(Directory.GetFiles(strFolder, "*.dgz").Single).Length
             Assert.True(lngBytes > 0 AndAlso lngBytes Mod PACKET = 0, lngBytes.ToString)
@@ -45,7 +45,7 @@ Public Class StreamTests
     <Fact>
     Public Sub ContinuousModeMakesASeriesInOneSubfolderUntilStop()
         Dim strFolder As String = NewFolder()
-        Using objForm As frmIQStream = StreamingForm(strFolder, New RadioButton With {.Name = "radioCaptureBytes"})
+        Using objForm As frmIQStream = StreamingForm(strFolder, "radioCaptureBytes")
             objForm.chkCreateFolder.Checked = True
             objForm.chkContinuousFileSize.Checked = True
             Stream(objForm, 7000)
@@ -71,7 +71,7 @@ Public Class StreamTests
             Process.Start("ln", String.Format("-s /dev/full ""{0}\{1:MM-dd-yyyy hh.mm.ss tt}.dgz""", strFolder, Now.AddSeconds(iSecond)).Replace("\", "/")).WaitForExit()
         Next
         Try
-            Using objForm As frmIQStream = StreamingForm(strFolder, New RadioButton With {.Name = "radioCaptureBytes"})
+            Using objForm As frmIQStream = StreamingForm(strFolder, "radioCaptureBytes")
                 objForm.chkContinuousFileSize.Checked = True
                 Stream(objForm, 20000)
                 Assert.Single(Directory.GetFiles(strFolder, "*.dgzm"))

@@ -658,6 +658,15 @@ Partial Public Class frmIQStream
         End Try
     End Function
 
+    ''' <summary>
+    ''' Missing_PCIe for no link, Degraded_PCIe below 8 GT/s, else Ok.
+    ''' </summary>
+    Private Function PCIeLinkStatus(ByVal sngLinkSpeed As Single) As StatusResponse
+        If sngLinkSpeed = 0 Then Return StatusResponse.Missing_PCIe
+        If sngLinkSpeed < 8 Then Return StatusResponse.Degraded_PCIe
+        Return StatusResponse.Ok
+    End Function
+
     Private Sub bttnInformation_Click(sender As Object, e As EventArgs) Handles bttnInformation.Click
         ' comboHostname passes the host name as the sender; only a click on the button shows the
         ' analyzer's details.
@@ -677,11 +686,7 @@ Partial Public Class frmIQStream
         End If
         If Me.ModelFamily = Platforms.SleepyHollow Then eStatus = eStatus Or StatusResponse.SleepyHollow
         Dim sngLinkSpeed As Single = PCIeLinkSpeed()
-        If sngLinkSpeed = 0 Then
-            eStatus = eStatus Or StatusResponse.Missing_PCIe
-        ElseIf sngLinkSpeed < 8 Then
-            eStatus = eStatus Or StatusResponse.Degraded_PCIe
-        End If
+        eStatus = eStatus Or PCIeLinkStatus(sngLinkSpeed)
         Me.lblSPAModel.Text = Me.SPA_Model
 
         Dim bAnswered As Boolean = (eStatus And StatusResponse.No_Response) = 0
@@ -732,11 +737,12 @@ Partial Public Class frmIQStream
     Private Sub lblPCIeStatus_Click(sender As Object, e As EventArgs) Handles lblPCIeStatus.Click
         Dim sngLinkSpeed As Single = PCIeLinkSpeed()
         Dim strMeaning As String = "The PCIe link runs at full speed."
-        If sngLinkSpeed = 0 Then
-            strMeaning = "No PCIe link: the PCIe card or its driver is missing."
-        ElseIf sngLinkSpeed < 8 Then
-            strMeaning = "The PCIe link is degraded: a fast stream may lose data."
-        End If
+        Select Case PCIeLinkStatus(sngLinkSpeed)
+            Case StatusResponse.Missing_PCIe
+                strMeaning = "No PCIe link: the PCIe card or its driver is missing."
+            Case StatusResponse.Degraded_PCIe
+                strMeaning = "The PCIe link is degraded: a fast stream may lose data."
+        End Select
         MsgBox(String.Format("PCIe link speed: {0} GT/s{1}{2}", sngLinkSpeed, vbCrLf, strMeaning), MsgBoxStyle.Information, Application.ProductName)
     End Sub
 

@@ -881,10 +881,10 @@ Partial Public Class frmIQStream
     Private Sub UpdateDiskSpace()
         Try
             Dim objDrive As New DriveInfo(Path.GetPathRoot(Path.GetFullPath(Me.txtOutputFolder.Text.Trim)))
-            Me.lblFreeSpace.Text = "Free: " & FormatRate(objDrive.AvailableFreeSpace) & "B"
+            Me.lblFreeSpace.Text = FormatRate(objDrive.AvailableFreeSpace) & "B"
         Catch ex As Exception
             ' No output folder yet
-            Me.lblFreeSpace.Text = "Free: -"
+            Me.lblFreeSpace.Text = "-"
         End Try
     End Sub
 

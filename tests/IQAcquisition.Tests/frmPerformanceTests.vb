@@ -2,16 +2,10 @@ Imports IQAcquisition
 
 Public Class frmPerformanceTests
 
-    ' A fresh, empty folder under the temp path stands in for a drive root.
-    Private Function NewTempRoot() As String
-        Dim strRoot As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "IQPerfTest_" & Guid.NewGuid().ToString("N"))
-        System.IO.Directory.CreateDirectory(strRoot)
-        Return strRoot
-    End Function
-
     <Fact>
     Public Sub BenchmarkDrive_FreeSpaceOf1_5GiB_Measures1GiBOnlyAndLeavesNothing()
-        Dim strRoot As String = Me.NewTempRoot()
+        ' A fresh, empty folder under the temp path stands in for a drive root.
+        Dim strRoot As String = NewFolder()
         Try
             Dim objDrive As New DriveDef
             objDrive.Name = "Test"

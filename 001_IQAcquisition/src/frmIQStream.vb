@@ -190,7 +190,8 @@ Partial Public Class frmIQStream
                 Me.lblTracePerSecond.Text = String.Format("Rate: {0}B/sec.", FormatRate((PreviousCumulativeCaptureBytes + CaptureBytes) / SecondsElapsed))
                 UpdateDiskSpace()
 
-            Loop While boolStreaming
+            ' boolStopStreaming keeps a Stop pressed in the pause above, before boolStreaming was set.
+            Loop While boolStreaming AndAlso Not boolStopStreaming
 
             ' The transfer must drain before the stop time is taken and the metadata written next
             ' to the data file.
@@ -214,12 +215,12 @@ Partial Public Class frmIQStream
                 strSCPIResponse = SendSCPI(":SENSe:IQ:SAMPle:CALibration:CONFiguration?", Me.comboHostname.Text, 3000).Trim
                 strMetadata = XMLContents(strFileName, SPA_Model, strSCPIResponse, strFrequencySpan, Me.chkTimeStamp.Checked, strBitDepth, CaptureBytes, dtStart, Me.comboHostname.Text)
                 ' For example, ...\IQ_Stream_001.biq gives ...\IQ_Stream_001.xml.
-                strMetadataFileName = strFileName.Replace(strDataFileExtension, "xml")
+                strMetadataFileName = Path.ChangeExtension(strFileName, "xml")
             ElseIf Me.comboOutputFormat.SelectedIndex = 2 Then
                 ' XDAT
                 strSCPIResponse = SendSCPI(":SENSe:IQ:SAMPle:CALibration:CONFiguration?", Me.comboHostname.Text, 3000).Trim
                 strMetadata = XDATContents(strFileName, SPA_Model, strSCPIResponse, strFrequencySpan, Me.chkTimeStamp.Checked, strBitDepth, CaptureBytes, dtStart, dtStop, Me.comboHostname.Text)
-                strMetadataFileName = strFileName.Replace(strDataFileExtension, "xhdr")
+                strMetadataFileName = Path.ChangeExtension(strFileName, "xhdr")
             End If
 
             File.WriteAllText(strMetadataFileName, strMetadata)
@@ -381,9 +382,11 @@ Partial Public Class frmIQStream
                 strFreq = strScpiResponse
             End If
             ' FormatFrequency output is "value unit". The two halves fill the text box and the
-            ' units label.
-            Me.txtCenterFreq.Text = strFreq.Split(" "c)(0)
-            Me.lblFreqUnits.Text = strFreq.Split(" "c)(1)
+            ' units label; a reply without a unit (empty, timed out or not a number) leaves both.
+            If strFreq.Contains(" ") Then
+                Me.txtCenterFreq.Text = strFreq.Split(" "c)(0)
+                Me.lblFreqUnits.Text = strFreq.Split(" "c)(1)
+            End If
 
             If Me.ModelFamily = Platforms.Raptor Then
                 strScpiResponse = SendSCPI(":IQ:SAMPle?", Me.comboHostname.Text, 3000).Trim

@@ -61,6 +61,14 @@ Public Class AnalyzerTests
             Assert.True(objForm.chkAutoAttenuation.Checked)
             Assert.False(objForm.chkPreamp.Checked)
             Assert.Equal("Ethernet", objForm.comboRaptorOutputPort.Text)
+
+            ' A centre frequency reply that is not a number leaves the box as it was; the rest
+            ' still downloads.
+            SendSCPI(":SENSe:FREQuency:CENTer ERR", HOST, 3000)
+            SendSCPI(":IQ:BITS F32", HOST, 3000)
+            objForm.bttnDownloadSettings.PerformClick()
+            Assert.Equal("1 GHz", objForm.txtCenterFreq.Text & " " & objForm.lblFreqUnits.Text)
+            Assert.Equal("32 Bits Float", objForm.comboCaptureBitDepth.Text)
         End Using
     End Sub
 

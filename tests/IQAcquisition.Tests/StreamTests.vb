@@ -38,6 +38,10 @@ Public Class StreamTests
             Assert.True(lngBytes > 0 AndAlso lngBytes Mod PACKET = 0, lngBytes.ToString)
             Assert.True(objForm.bttnStreamIQ.Enabled)
             Assert.True(objForm.pnlMainUI.Enabled)
+
+            ' A Stop pressed before the transfer starts ends the run as well.
+            Stream(objForm, 100)
+            Assert.Equal("Play", objForm.bttnStreamIQ.ImageKey)
         End Using
         Directory.Delete(strFolder, True)
     End Sub

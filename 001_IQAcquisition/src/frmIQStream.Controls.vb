@@ -37,7 +37,7 @@ Partial Class frmIQStream
     Friend WithEvents updnReferenceLevel As System.Windows.Forms.NumericUpDown
     Friend WithEvents chkAutoAttenuation As System.Windows.Forms.CheckBox
     Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents lblAttenutionUnits As System.Windows.Forms.Label
+    Friend WithEvents lblAttenuationUnits As System.Windows.Forms.Label
     Friend WithEvents updnAttenuation As System.Windows.Forms.NumericUpDown
     Friend WithEvents pnlMainUI As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel

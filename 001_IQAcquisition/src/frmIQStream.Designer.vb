@@ -66,7 +66,7 @@ Partial Class frmIQStream
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lblSampleRate = New System.Windows.Forms.Label()
         Me.Label14 = New System.Windows.Forms.Label()
-        Me.lblAttenutionUnits = New System.Windows.Forms.Label()
+        Me.lblAttenuationUnits = New System.Windows.Forms.Label()
         Me.pnlMainUI = New System.Windows.Forms.Panel()
         Me.lblSPAModel = New System.Windows.Forms.Label()
         Me.pbDownloading = New System.Windows.Forms.ProgressBar()
@@ -772,14 +772,14 @@ Partial Class frmIQStream
         Me.Label14.TabIndex = 14
         Me.Label14.Text = "dBm"
         '
-        'lblAttenutionUnits
+        'lblAttenuationUnits
         '
-        Me.lblAttenutionUnits.AutoSize = True
-        Me.lblAttenutionUnits.Location = New System.Drawing.Point(236, 172)
-        Me.lblAttenutionUnits.Name = "lblAttenutionUnits"
-        Me.lblAttenutionUnits.Size = New System.Drawing.Size(22, 15)
-        Me.lblAttenutionUnits.TabIndex = 17
-        Me.lblAttenutionUnits.Text = "dB"
+        Me.lblAttenuationUnits.AutoSize = True
+        Me.lblAttenuationUnits.Location = New System.Drawing.Point(236, 172)
+        Me.lblAttenuationUnits.Name = "lblAttenuationUnits"
+        Me.lblAttenuationUnits.Size = New System.Drawing.Size(22, 15)
+        Me.lblAttenuationUnits.TabIndex = 17
+        Me.lblAttenuationUnits.Text = "dB"
         '
         'pnlMainUI
         '
@@ -798,7 +798,7 @@ Partial Class frmIQStream
         Me.pnlMainUI.Controls.Add(Me.bttnConnectAnalyzer)
         Me.pnlMainUI.Controls.Add(Me.chkContinuousFileSize)
         Me.pnlMainUI.Controls.Add(Me.updnAttenuation)
-        Me.pnlMainUI.Controls.Add(Me.lblAttenutionUnits)
+        Me.pnlMainUI.Controls.Add(Me.lblAttenuationUnits)
         Me.pnlMainUI.Controls.Add(Me.Label15)
         Me.pnlMainUI.Controls.Add(Me.comboRaptorOutputPort)
         Me.pnlMainUI.Controls.Add(Me.chkPreamp)

@@ -16,7 +16,7 @@ Partial Public Class frmIQStream
     ''' <summary>
     ''' State of the title-bar drag: Moving from MouseDown until MouseUp.
     ''' </summary>
-    Friend Enum MOuseMovements
+    Friend Enum MouseMovements
         None
         Moving
     End Enum

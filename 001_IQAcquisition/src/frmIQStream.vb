@@ -8,7 +8,7 @@ Partial Public Class frmIQStream
     Dim boolStopStreaming As Boolean
     Dim CurrentFolder As String
     Dim PrevUpDnCaptureBytesValue As Decimal
-    Dim MouseMovement As MOuseMovements
+    Dim MouseMovement As MouseMovements
     Dim FormLocation As Rectangle
     Dim MouseDwnScreen As Point
     Dim comboHostnameModified As Boolean
@@ -257,7 +257,7 @@ Partial Public Class frmIQStream
         Pause(2)
     End Sub
 
-    Private Sub updnMaxFileSize_ValueChanged(sender As Object, e As EventArgs) Handles updnCaptureBytes.ValueChanged
+    Private Sub updnCaptureBytes_ValueChanged(sender As Object, e As EventArgs) Handles updnCaptureBytes.ValueChanged
         ' In VB, CInt(True) is -1, so values of 100 and above show 0 decimals and smaller values
         ' show 1.
         Me.updnCaptureBytes.DecimalPlaces = 1 + CInt(Me.updnCaptureBytes.Value >= 100)
@@ -293,12 +293,12 @@ Partial Public Class frmIQStream
             Dim strSubfolder() As String
             strSubfolder = Directory.GetDirectories(Me.txtOutputFolder.Text, "*.*", SearchOption.AllDirectories)
             Dim strDGZfile() As String = Directory.GetFiles(Me.txtOutputFolder.Text, "*.dgz", SearchOption.AllDirectories)
-            Dim strBIQileFile() As String = Directory.GetFiles(Me.txtOutputFolder.Text, "*.biq", SearchOption.AllDirectories)
+            Dim strBIQFile() As String = Directory.GetFiles(Me.txtOutputFolder.Text, "*.biq", SearchOption.AllDirectories)
             Dim strXMLfile() As String = Directory.GetFiles(Me.txtOutputFolder.Text, "*.xml", SearchOption.AllDirectories)
             Dim strXDATFile() As String = Directory.GetFiles(Me.txtOutputFolder.Text, "*.xdat", SearchOption.AllDirectories)
             Dim strXHDRFile() As String = Directory.GetFiles(Me.txtOutputFolder.Text, "*.xhdr", SearchOption.AllDirectories)
             ' Only these five extensions are counted and deleted. Any other files stay in place.
-            Dim intFiles As Integer = strDGZfile.Count + strXDATFile.Count + strXHDRFile.Count + strBIQileFile.Count + strXMLfile.Count
+            Dim intFiles As Integer = strDGZfile.Count + strXDATFile.Count + strXHDRFile.Count + strBIQFile.Count + strXMLfile.Count
             Dim strFile As String
             Dim intByteCount As Long = 0
             For Each strFile In strDGZfile
@@ -313,7 +313,7 @@ Partial Public Class frmIQStream
                 Dim objFile As New FileInfo(strFile)
                 intByteCount += objFile.Length
             Next
-            For Each strFile In strBIQileFile
+            For Each strFile In strBIQFile
                 Dim objFile As New FileInfo(strFile)
                 intByteCount += objFile.Length
             Next
@@ -334,7 +334,7 @@ Partial Public Class frmIQStream
                 For Each strFile In strXHDRFile
                     File.Delete(strFile)
                 Next
-                For Each strFile In strBIQileFile
+                For Each strFile In strBIQFile
                     File.Delete(strFile)
                 Next
                 For Each strFile In strXMLfile
@@ -465,7 +465,7 @@ Partial Public Class frmIQStream
 
     Private Sub chkAutoAttenuation_CheckedChanged(sender As Object, e As EventArgs) Handles chkAutoAttenuation.CheckedChanged
         Me.updnAttenuation.Enabled = Not Me.chkAutoAttenuation.Checked
-        Me.lblAttenutionUnits.Enabled = Not Me.chkAutoAttenuation.Checked
+        Me.lblAttenuationUnits.Enabled = Not Me.chkAutoAttenuation.Checked
     End Sub
 
     Private Sub Label1_DoubleClick(sender As Object, e As EventArgs) Handles Label1.DoubleClick
@@ -512,7 +512,7 @@ Partial Public Class frmIQStream
         ' to the form would shift during the drag.
         Me.MouseDwnScreen.X = System.Windows.Forms.Cursor.Position.X
         Me.MouseDwnScreen.Y = System.Windows.Forms.Cursor.Position.Y
-        MouseMovement = MOuseMovements.Moving
+        MouseMovement = MouseMovements.Moving
     End Sub
 
     Private Sub pnlTitleBar_DoubleClick(sender As Object, e As EventArgs) Handles pnlTitleBar.DoubleClick, lblTitleBar.DoubleClick
@@ -525,7 +525,7 @@ Partial Public Class frmIQStream
 
     Private Sub pnlTitleBar_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlTitleBar.MouseMove, lblTitleBar.MouseMove
         Dim MouseMovedScreen As New Point(System.Windows.Forms.Cursor.Position)
-        If MouseMovement = MOuseMovements.Moving Then
+        If MouseMovement = MouseMovements.Moving Then
             'Change the form back to 'Normal', the user can change and MAX when moving
             If Me.WindowState = FormWindowState.Maximized Then
                 ' Dragging a maximized form first returns it to normal size.
@@ -538,7 +538,7 @@ Partial Public Class frmIQStream
 
     Private Sub pnlTitleBar_MouseUp(sender As Object, e As MouseEventArgs) Handles pnlTitleBar.MouseUp, lblTitleBar.MouseUp
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        MouseMovement = MOuseMovements.None
+        MouseMovement = MouseMovements.None
     End Sub
 
     Private Sub bttnMinimizeApplication_Click(sender As Object, e As EventArgs) Handles bttnMinimizeApplication.Click
